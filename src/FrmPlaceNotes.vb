@@ -1,0 +1,3 @@
+Public Class FrmPlaceNotes
+    Inherits System.Windows.Forms.Form
+End Class
